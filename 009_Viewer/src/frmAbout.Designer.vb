@@ -103,7 +103,7 @@ Partial Class frmAbout
         Me.LinkLabel2.TabIndex = 16
         Me.LinkLabel2.TabStop = True
         Me.LinkLabel2.Text = "Home page"
-        Me.LinkLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LinkLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblProgramDescription
         '
