@@ -59,6 +59,14 @@ Public Class CodeControl
 
     End Sub
 
+    ''' <summary>
+    ''' Colours again once the box is shown: Mono's RichTextBox drops the colours it was given
+    ''' before its window was made.
+    ''' </summary>
+    Private Sub RichTextBox1_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RichTextBox1.VisibleChanged
+        If RichTextBox1.Visible Then ColorizeRegex(RichTextBox1)
+    End Sub
+
     Private Sub AddPattern(ByVal Pattern As String, ByVal SelColor As Color)
         Dim s As New Syntax
         s.Pattern = Pattern

@@ -1,6 +1,7 @@
 Imports System.Text.RegularExpressions
 
 Public Class CodeControl
+    Implements Plugins.IPlugin
 
     Dim SyntaxList As List(Of Syntax)
 
@@ -57,6 +58,14 @@ Public Class CodeControl
 
     End Sub
 
+    ''' <summary>
+    ''' Colours again once the box is shown: Mono's RichTextBox drops the colours it was given
+    ''' before its window was made.
+    ''' </summary>
+    Private Sub RichTextBox1_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RichTextBox1.VisibleChanged
+        If RichTextBox1.Visible Then ColorizeRegex(RichTextBox1)
+    End Sub
+
     Private Sub AddPattern(ByVal Pattern As String, ByVal SelColor As Color)
         Dim Rec As Syntax
         Rec.Pattern = Pattern
@@ -80,5 +89,44 @@ Public Class CodeControl
         AddPattern("\/\>", Color.Blue)
         AddPattern("\<\/", Color.Blue)
     End Sub
+
+#Region "Plug-in"
+
+    ''' <summary>
+    ''' Reads the file into Text, which colours it.
+    ''' </summary>
+    Public Function View(ByVal FilePath As String) As String Implements Plugins.IPlugin.View
+        Dock = DockStyle.Fill
+        Dim file As New IO.FileStream(FilePath, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+        Dim reader As New IO.StreamReader(file)
+        Me.Text = reader.ReadToEnd()
+        reader.Close()
+        file.Close()
+        Return ""
+    End Function
+
+    Public Function Thumb(ByVal FilePath As String, ByVal Width As Integer, ByVal Height As Integer) As Image Implements Plugins.IPlugin.Thumb
+        Return Nothing
+    End Function
+
+    Public ReadOnly Property PluginName() As String Implements Plugins.IPlugin.PluginName
+        Get
+            Return "XML viewer plugin"
+        End Get
+    End Property
+
+    Public ReadOnly Property Vendor() As String Implements Plugins.IPlugin.Vendor
+        Get
+            Return "SeltaZo"
+        End Get
+    End Property
+
+    Public ReadOnly Property Version() As String Implements Plugins.IPlugin.Version
+        Get
+            Return "1.0"
+        End Get
+    End Property
+
+#End Region
 
 End Class
