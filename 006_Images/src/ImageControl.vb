@@ -19,7 +19,7 @@ Public Class ImageControl
     ''' Returns a thumbnail that fits inside Width x Height with the picture's proportions kept, or
     ''' Nothing if the file cannot be loaded.
     ''' </summary>
-    Public Function Thumb(ByVal FilePath As String, ByVal Width As Integer, ByVal Height As Integer) As Image
+    Public Function Thumb(ByVal FilePath As String, ByVal Width As Integer, ByVal Height As Integer) As Image Implements Plugins.IPlugin.Thumb
 
         Dim img As Image
         Dim Retour As Image
@@ -58,7 +58,7 @@ Public Class ImageControl
 
 
 
-    Public Function View(ByVal FilePath As String) As String
+    Public Function View(ByVal FilePath As String) As String Implements Plugins.IPlugin.View
 
         Dock = DockStyle.Fill
 
