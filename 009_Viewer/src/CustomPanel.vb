@@ -14,10 +14,6 @@ Public Class CustomPanel
     Private _Curvature As Integer
     Private _GradientMode As LinearGradientMode = LinearGradientMode.None
 
-    Public Sub New()
-        'Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.UserPaint, True)
-    End Sub
-
     Public Property BackColor2() As Color
         Get
             Return _BackColor2
