@@ -20,6 +20,14 @@ Public Class CodePluginTests
     End Sub
 
     <Fact>
+    Public Sub HtmlWithAQuoteLeftOpenIsShownAtOnce()
+        Dim Clock As Stopwatch = Stopwatch.StartNew()
+        Using Main As frmMain = ShowFile(MakeFile("open.html", "<p title=""intro>" & New String("x"c, 17) & "</p>"))
+            Assert.InRange(Clock.Elapsed.TotalSeconds, 0, 5)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub XmlIsShownColoured()
         Dim Source As String = "<catalog name=""books""></catalog>"
         Using Main As frmMain = ShowFile(MakeFile("data.xml", Source))

@@ -79,7 +79,7 @@ Public Class CodeControl
         AddPattern("\w+=", Color.Blue)
         AddPattern("\<\w+", Color.Brown)
         AddPattern("\</\w+\>", Color.Brown)
-        AddPattern("\""(.*?)+\""", Color.Red)
+        AddPattern("\""(.*?)\""", Color.Red)
         AddPattern("\<", Color.Blue)
         AddPattern("\>", Color.Blue)
         AddPattern("\/\>", Color.Blue)
