@@ -69,4 +69,18 @@ Public Class ViewerTests
                 "XML viewer plugin|1.0|SeltaZo"}, Names.ToArray())
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AboutShowsAnEmptyListWithNoPluginsFolder()
+        Dim Folder As String = Path.Combine(Application.StartupPath, "Plugins")
+        Directory.Move(Folder, Folder & ".away")
+        Try
+            Using Main As New frmMain
+                Main.Show()
+                Assert.Equal("SeltaZo Viewer", CloseMessageBox(Sub() Main.AboutToolStripMenuItem.PerformClick()))
+            End Using
+        Finally
+            Directory.Move(Folder & ".away", Folder)
+        End Try
+    End Sub
 End Class

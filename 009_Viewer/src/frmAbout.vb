@@ -20,8 +20,8 @@ Public Class frmAbout
     Private Sub PluginsInfo()
         Me.ListView1.Items.Clear()
         Dim PlOld As ListViewItem
-        ' Every file in the folder is tried, and a missing Plugins folder throws here, outside the
-        ' Try.
+        ' Every file in the folder is tried; with no Plugins folder the list stays empty.
+        If Not My.Computer.FileSystem.DirectoryExists(Application.StartupPath + "\Plugins") Then Exit Sub
         For Each ItemName As String In My.Computer.FileSystem.GetFiles(Application.StartupPath + "\Plugins")
             ' Any failure for one file, such as a non-assembly file, a load or type error, or a
             ' throwing constructor, silently skips that file's remaining types.
