@@ -26,7 +26,7 @@ Module modMain
 End Module
 NotInheritable Class WinAPI
 
-    <StructLayout(LayoutKind.Sequential)>
+    <StructLayout(LayoutKind.Sequential, CharSet:=CharSet.Auto)>
     Structure SHFILEINFO
         Dim hIcon As IntPtr
         Dim iIcon As Int32

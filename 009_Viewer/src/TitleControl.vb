@@ -47,5 +47,7 @@ Public Class TitleControl
         format1.Trimming = StringTrimming.EllipsisPath
         e.Graphics.DrawString(Me.Label1.Text, Me.Label1.Font, myBrush, rectF1, format1)
         e.Graphics.DrawImage(Me.PictureBox2.Image, Me.PictureBox2.Left, Me.PictureBox2.Top, Me.PictureBox2.Width, Me.PictureBox2.Height)
+        myBrush.Dispose()
+        format1.Dispose()
     End Sub
 End Class

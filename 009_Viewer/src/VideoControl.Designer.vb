@@ -38,6 +38,7 @@ Partial Class VideoControl
         'ToolStrip1
         '
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbPlay, Me.tsbStop, Me.tslTime, Me.tsbPause})
+        Me.ToolStrip1.Enabled = False
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Size = New System.Drawing.Size(574, 25)
@@ -92,6 +93,7 @@ Partial Class VideoControl
         'TrackBar1
         '
         Me.TrackBar1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.TrackBar1.Enabled = False
         Me.TrackBar1.Location = New System.Drawing.Point(0, 451)
         Me.TrackBar1.Name = "TrackBar1"
         Me.TrackBar1.Size = New System.Drawing.Size(574, 45)

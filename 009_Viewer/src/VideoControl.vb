@@ -31,6 +31,11 @@ Public Class VideoControl
         g.DrawImage(Bmp3, 0, h)
         g.DrawImage(Bmp4, w, h)
         g.Dispose()
+        b.Dispose()
+        Bmp1.Dispose()
+        Bmp2.Dispose()
+        Bmp3.Dispose()
+        Bmp4.Dispose()
         s.GetFrameClose()
         am.Close()
         s = Nothing
@@ -40,13 +45,17 @@ Public Class VideoControl
 
     Public Function View(ByVal FilePath As String) As String
         Try
+            Dim OldPlayer As Video = VideoPlayer
             VideoPlayer = New Video(FilePath, False)
+            If OldPlayer IsNot Nothing Then OldPlayer.Dispose()
             VideoPlayer.Owner = Me.Panel2
             Me.Panel2.Size = VideoPlayer.DefaultSize
             CenterLocate()
             ' The track bar counts whole seconds; CInt rounds, so 12.6 seconds gives a maximum of
             ' 13.
             Me.TrackBar1.Maximum = CInt(VideoPlayer.Duration)
+            Me.ToolStrip1.Enabled = True
+            Me.TrackBar1.Enabled = True
             Return VideoPlayer.DefaultSize.Width.ToString + "x" + VideoPlayer.DefaultSize.Height.ToString
         Catch ex As Exception
             Me.ToolStrip1.Enabled = False

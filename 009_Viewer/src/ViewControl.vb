@@ -48,10 +48,10 @@ Public Class ViewControl
         Me.TitleControl1.Text = ""
         Me.TitleControl1.Picture = Nothing
         Me.Label1.Visible = False
-        If Me.Panel1.Controls.Count > 0 Then
-            ' Disposes the previous plugin control; Controls.Clear only detaches it.
+        Do While Me.Panel1.Controls.Count > 0
+            ' Disposes the previous plugin controls; Controls.Clear only detaches them.
             Me.Panel1.Controls(0).Dispose()
-        End If
+        Loop
         Me.Panel1.Controls.Clear()
     End Sub
 End Class
