@@ -52,6 +52,7 @@ Public Class ImageControl
                 Retour = img.GetThumbnailImage(ThumbWidth, ThumbHeight, Nothing, Nothing)
             Catch
             End Try
+            img.Dispose()
         End If
         Return Retour
     End Function
@@ -164,16 +165,16 @@ Public Class ImageControl
 
     End Sub
     ''' <summary>
-    ''' Wide pictures fill the panel width and all others fill its height, keeping the aspect ratio.
-    ''' For example, 1600x1200 in a panel 637 wide becomes 637x477.
+    ''' Pictures wider than the panel in proportion fill its width and all others fill its height,
+    ''' keeping the aspect ratio. For example, 1600x1200 in a 637x484 panel becomes 637x477.
     ''' </summary>
     Private Sub FitToPage()
-        'W > H
-        If img.Width > img.Height Then
+        'W / H > panel W / H
+        If img.Width / img.Height > Panel1.Width / Panel1.Height Then
             Dim RAW As Double = img.Width / img.Height
             PictureBox1.Width = Panel1.Width
             PictureBox1.Height = PictureBox1.Width / RAW
-            'W < H
+            'W / H <= panel W / H
         Else
             Dim RAH As Double = img.Height / img.Width
             PictureBox1.Height = Panel1.Height
