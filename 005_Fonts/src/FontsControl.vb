@@ -45,6 +45,7 @@ Public Class FontsControl
             e.Graphics.DrawString(fontnamecomplete, f, b, p)
             'Increases the Y position of the next string
             p.Y += f.Height
+            f.Dispose()
         End If
         If fam(0).IsStyleAvailable(FontStyle.Bold) Then
             fontnamecomplete = ""
@@ -55,6 +56,7 @@ Public Class FontsControl
             e.Graphics.DrawString(fontnamecomplete, f, b, p)
             'Increases the Y position of the next string
             p.Y += f.Height
+            f.Dispose()
         End If
         If fam(0).IsStyleAvailable(FontStyle.Italic) Then
             fontnamecomplete = ""
@@ -65,6 +67,7 @@ Public Class FontsControl
             e.Graphics.DrawString(fontnamecomplete, f, b, p)
             'Increases the Y position of the next string
             p.Y += f.Height
+            f.Dispose()
         End If
         ' Checks the combined Bold and Italic flags as one style, separately from Bold and Italic
         ' alone.
@@ -77,6 +80,7 @@ Public Class FontsControl
             e.Graphics.DrawString(fontnamecomplete, f, b, p)
             'Increases the Y position of the next string
             p.Y += f.Height
+            f.Dispose()
         End If
         If fam(0).IsStyleAvailable(FontStyle.Underline) Then
             fontnamecomplete = ""
@@ -87,6 +91,7 @@ Public Class FontsControl
             e.Graphics.DrawString(fontnamecomplete, f, b, p)
             'Increases the Y position of the next string
             p.Y += f.Height
+            f.Dispose()
         End If
         If fam(0).IsStyleAvailable(FontStyle.Strikeout) Then
             fontnamecomplete = ""
@@ -97,10 +102,13 @@ Public Class FontsControl
             e.Graphics.DrawString(fontnamecomplete, f, b, p)
             'Increases the Y position of the next string
             p.Y += f.Height
+            f.Dispose()
         End If
 
         'Increasing the Y position 
         p.Y += 10
+        b.Dispose()
+        col.Dispose()
     End Sub
 
     Public ReadOnly Property PluginName() As String Implements Plugins.IPlugin.PluginName
