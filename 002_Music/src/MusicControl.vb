@@ -34,13 +34,13 @@ Public Class MusicControl
         AudioPlayer.Stop()
     End Sub
 
-    Private Sub VideoPlayer_Ending(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AudioPlayer.Ending
+    Private Sub AudioPlayer_Ending(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AudioPlayer.Ending
         Timer1.Stop()
         tslTime.Text = getTime()
         TrackBar1.Value = AudioPlayer.CurrentPosition
     End Sub
 
-    Private Sub VideoPlayer_Pausing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AudioPlayer.Pausing
+    Private Sub AudioPlayer_Pausing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AudioPlayer.Pausing
         Timer1.Stop()
         tslTime.Text = getTime()
         TrackBar1.Value = AudioPlayer.CurrentPosition
@@ -50,7 +50,7 @@ Public Class MusicControl
     ''' The timer refreshes the time and seek bar only while playing. The stop, pause and end
     ''' handlers halt it after one last refresh.
     ''' </summary>
-    Private Sub VideoPlayer_Starting(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AudioPlayer.Starting
+    Private Sub AudioPlayer_Starting(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AudioPlayer.Starting
         Timer1.Start()
         tslTime.Text = getTime()
         TrackBar1.Value = AudioPlayer.CurrentPosition
@@ -61,7 +61,7 @@ Public Class MusicControl
         tslTime.Text = getTime()
     End Sub
 
-    Private Sub VideoPlayer_Stopping(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AudioPlayer.Stopping
+    Private Sub AudioPlayer_Stopping(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AudioPlayer.Stopping
         Timer1.Stop()
         tslTime.Text = getTime()
         TrackBar1.Value = AudioPlayer.CurrentPosition
