@@ -21,13 +21,13 @@ Public Class ViewControl
                 Dim a As Assembly
 
                 a = Assembly.LoadFrom(Application.StartupPath & "\Plugins\" & plugin)
-                Dim t2 As Type 'type 2
-                Dim t As Type 'type
+                Dim PluginInterface As Type
+                Dim t As Type
                 ' Every IPlugin type is created and added; with several, the last View result is
                 ' returned.
                 For Each t In a.GetTypes
-                    t2 = t.GetInterface("Plugins.IPlugin") 'this is the loads the interface code 
-                    If Not IsNothing(t2) Then
+                    PluginInterface = t.GetInterface("Plugins.IPlugin")
+                    If Not IsNothing(PluginInterface) Then
                         Dim p As IPlugin = Activator.CreateInstance(t)
                         Me.Panel1.Controls.Add(CType(p, Control))
                         re = p.View(FilePath)

@@ -19,29 +19,29 @@ Public Class frmAbout
     End Sub
     Private Sub PluginsInfo()
         Me.ListView1.Items.Clear()
-        Dim PlOld As ListViewItem
+        Dim PluginItem As ListViewItem
         ' Every file in the folder is tried; with no Plugins folder the list stays empty.
         If Not My.Computer.FileSystem.DirectoryExists(Application.StartupPath + "\Plugins") Then Exit Sub
         For Each ItemName As String In My.Computer.FileSystem.GetFiles(Application.StartupPath + "\Plugins")
             ' Any failure for one file, such as a non-assembly file, a load or type error, or a
             ' throwing constructor, silently skips that file's remaining types.
             Try
-                Dim IsPlugin As Type
+                Dim PluginInterface As Type
                 Dim pl As Plugins.IPlugin
                 Dim t As Type
                 Dim PluginsDll As Assembly = Assembly.LoadFrom(ItemName)
                 For Each t In PluginsDll.GetTypes
                     ' Matches the interface by full name; each match needs a public parameterless
                     ' constructor.
-                    IsPlugin = t.GetInterface("Plugins.IPlugin")
+                    PluginInterface = t.GetInterface("Plugins.IPlugin")
 
-                    If Not IsNothing(IsPlugin) Then
+                    If Not IsNothing(PluginInterface) Then
                         pl = CType(Activator.CreateInstance(t), Plugins.IPlugin)
-                        PlOld = New ListViewItem
-                        PlOld.Text = pl.PluginName
-                        PlOld.SubItems.Add(pl.Version)
-                        PlOld.SubItems.Add(pl.Vendor)
-                        Me.ListView1.Items.Add(PlOld)
+                        PluginItem = New ListViewItem
+                        PluginItem.Text = pl.PluginName
+                        PluginItem.SubItems.Add(pl.Version)
+                        PluginItem.SubItems.Add(pl.Vendor)
+                        Me.ListView1.Items.Add(PluginItem)
                     End If
                 Next
             Catch ex As Exception
