@@ -28,7 +28,6 @@ Public Class CodeControl
     ''' </summary>
     Private Sub ColorizeRegex(ByVal rtf As RichTextBox)
 
-        Dim sPattern As String
         Dim iMatchIndex As Integer
         Dim mc As MatchCollection
         Dim rg As Regex
@@ -45,8 +44,7 @@ Public Class CodeControl
             ' Later patterns overwrite earlier colours: in <a href="x">, "<a" turns brown,
             ' then "<" turns blue.
             For Each s As Syntax In SyntaxList
-                sPattern = s.Pattern
-                rg = New Regex(sPattern, RegexOptions.IgnoreCase)
+                rg = New Regex(s.Pattern, RegexOptions.IgnoreCase)
                 mc = rg.Matches(hiddenRichTextBox.Text)
                 For iMatchIndex = 0 To mc.Count - 1
                     hiddenRichTextBox.Select(mc(iMatchIndex).Index, mc(iMatchIndex).Length)

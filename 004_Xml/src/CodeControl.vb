@@ -32,8 +32,7 @@ Public Class CodeControl
         hiddenRichTextBox.Font = New Font("Courier New", 10)
         hiddenRichTextBox.Text = rtf.Text
 
-        Dim matchString As MatchCollection
-        Dim expr As String
+        Dim matches As MatchCollection
 
         Dim I As Integer
         Dim rgx As Regex
@@ -42,11 +41,10 @@ Public Class CodeControl
         If hiddenRichTextBox.Text.Length > 0 Then
             Dim mySyntax As Syntax
             For Each mySyntax In SyntaxList
-                expr = mySyntax.Pattern
-                rgx = New Regex(expr, RegexOptions.IgnoreCase)
-                matchString = rgx.Matches(hiddenRichTextBox.Text)
-                For I = 0 To (matchString.Count - 1)
-                    hiddenRichTextBox.Select(matchString(I).Index, matchString(I).Length)
+                rgx = New Regex(mySyntax.Pattern, RegexOptions.IgnoreCase)
+                matches = rgx.Matches(hiddenRichTextBox.Text)
+                For I = 0 To (matches.Count - 1)
+                    hiddenRichTextBox.Select(matches(I).Index, matches(I).Length)
                     hiddenRichTextBox.SelectionColor = mySyntax.SelColor
                 Next
             Next
