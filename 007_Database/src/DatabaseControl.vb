@@ -25,7 +25,6 @@ Public Class DatabaseControl
 
     Private Sub ReadTables()
         Dim NewConnection As OleDbConnection = New OleDbConnection
-        Dim NewCommand As OleDbCommand = New OleDbCommand
         Dim NewTable As DataTable
         Dim I As Integer
         ListBox1.Items.Clear()
@@ -129,11 +128,11 @@ Public Class DatabaseControl
         Dim NewDataSet As DataSet
         ' For dBASE the Jet provider treats the folder as the database and each file as a table,
         ' so the connection opens the directory and selects by file name.
-        Dim FilePath As String = Path.GetDirectoryName(m_FilePath)
+        Dim FolderPath As String = Path.GetDirectoryName(m_FilePath)
         Dim FileName As String = Path.GetFileName(m_FilePath)
         Try
             ' Extended Properties picks the Jet dBASE driver, "dBASE III" or "dBASE IV".
-            NewConnection.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FilePath & _
+            NewConnection.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & _
                                                                         ";Extended Properties=" & DBVersion
             NewCommand.CommandText = "SELECT * FROM [" & FileName & "]"
             NewCommand.Connection = NewConnection
