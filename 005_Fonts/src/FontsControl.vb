@@ -22,7 +22,6 @@ Public Class FontsControl
     Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
         Dim p As New PointF(10, 10)
         Dim b As New SolidBrush(Drawing.Color.Black)
-        Dim fpos As Integer = 0
         Dim fontname As String = ""
         Dim fontnamecomplete As String
         Dim col As New PrivateFontCollection
